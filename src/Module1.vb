@@ -82,8 +82,10 @@ Module Module1
             ' units while txtDDif and txtNDif show only the remainder.
             Form1.txtTotalEnergy.Text = energyAll
 
-            ' Total3 and Total4 are set only when their box is ticked. Otherwise they keep their
-            ' earlier value (0 on the first run) and still enter the sums below.
+            ' Total3 and Total4 count only when their box is ticked: an unticked discount adds 0
+            ' to the sums below, not the value left from an earlier run.
+            Total3 = 0
+            Total4 = 0
             If Form1.CheckBox1.Checked = True Then
                 ' Discounted units are billed at priceE1 and removed from day consumption so they
                 ' are not charged twice. For example, 300 kWh with 100 discounted leaves 200 at
