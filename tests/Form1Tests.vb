@@ -12,13 +12,15 @@ Public Class Form1Tests
         Threading.Thread.CurrentThread.CurrentCulture = savedCulture
     End Sub
 
-    ' The main window shown, with the example readings and prices typed in.
-    Private Function Filled() As Global.Tok.Form1
+    ' The main window shown, with the example readings and prices typed in, and the day discount
+    ' ticked for 100 kWh at 0.1 where asked.
+    Private Function Filled(Optional dayDiscount As Boolean = False) As Global.Tok.Form1
         Dim f = Global.Tok.My.MyProject.Forms.Form1
         f.Show()
         f.txtDN.Text = "1500" : f.txtDS.Text = "1200"
         f.txtNN.Text = "800" : f.txtNS.Text = "700"
         f.txtPriceD.Text = "0.2" : f.txtPriceN.Text = "0.1"
+        If dayDiscount Then f.CheckBox1.Checked = True : f.txtEd.Text = "100" : f.txtPriceE1.Text = "0.1"
         Return f
     End Function
 
@@ -66,8 +68,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub DiscountsCountOnlyWhileTicked()
-        Dim f = Filled()
-        f.CheckBox1.Checked = True : f.txtEd.Text = "100" : f.txtPriceE1.Text = "0.1"
+        Dim f = Filled(True)
         f.CheckBox2.Checked = True : f.txtEn.Text = "50" : f.txtPriceE2.Text = "0.05"
         f.btnCalculate.PerformClick()
         Assert.Equal({"400", "200", "50", "40.00000", "5.00000", "10.00000", "2.50000", "57.50"},
@@ -91,8 +92,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub ClearEmptiesTickedDiscountAndZeroesUnticked()
-        Dim f = Filled()
-        f.CheckBox1.Checked = True : f.txtEd.Text = "100" : f.txtPriceE1.Text = "0.1"
+        Dim f = Filled(True)
         f.btnCalculate.PerformClick()
         f.TextBox4.Text = "2"
         f.btnClear.PerformClick()
@@ -103,8 +103,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveWritesTheReportInUtf8()
-        Dim f = Filled()
-        f.CheckBox1.Checked = True : f.txtEd.Text = "100" : f.txtPriceE1.Text = "0.1"
+        Dim f = Filled(True)
         f.btnCalculate.PerformClick()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
         OnNextDialog(file)
