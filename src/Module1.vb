@@ -48,7 +48,10 @@ Module Module1
 
     Public Function GetData() As Integer
         ' Each line converts text to Double implicitly. A box that fails to convert skips only its
-        ' own line, so its field keeps the value from the previous run (0 before any run).
+        ' own line, so its field stays at the 0 set here, not at the value from the previous run.
+        energy1 = 0 : energy2 = 0 : energy3 = 0 : energy4 = 0
+        energyprem1 = 0 : energyprem2 = 0
+        price1 = 0 : price2 = 0 : priceE1 = 0 : priceE2 = 0
         On Error Resume Next
         energy1 = Form1.txtDN.Text
         energy2 = Form1.txtDS.Text
@@ -89,12 +92,14 @@ Module Module1
             If Form1.CheckBox1.Checked = True Then
                 ' Discounted units are billed at priceE1 and removed from day consumption so they
                 ' are not charged twice. For example, 300 kWh with 100 discounted leaves 200 at
-                ' price1.
+                ' price1. They are the first kWh, so no more than the consumption.
+                If energyprem1 > energytotal1 Then energyprem1 = energytotal1
                 Total3 = energyprem1 * priceE1
                 energytotal1 = energytotal1 - energyprem1
             End If
 
             If Form1.CheckBox2.Checked = True Then
+                If energyprem2 > energytotal2 Then energyprem2 = energytotal2
                 Total4 = energyprem2 * priceE2
                 energytotal2 = energytotal2 - energyprem2
             End If

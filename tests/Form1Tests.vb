@@ -64,6 +64,10 @@ Public Class Form1Tests
         Assert.Equal({"400", "300", "100", "60.00000", "10.00000", "0.00000", "0.00000", "70.00", "14.00", "84.00"},
                      {f.txtTotalEnergy.Text, f.txtDDif.Text, f.txtNDif.Text, f.txtPriceEnd1.Text, f.txtPriceEnd2.Text,
                       f.txtPriceEnd3.Text, f.txtPriceEnd4.Text, f.txtTotalPrice.Text, f.txtDDS.Text, f.txtPriceDDS.Text})
+        ' An emptied box reads 0, not the value from the run before.
+        f.txtDS.Text = ""
+        f.btnCalculate.PerformClick()
+        Assert.Equal({"1500", "1600", "310.00"}, {f.txtDDif.Text, f.txtTotalEnergy.Text, f.txtTotalPrice.Text})
     End Sub
 
     <Fact>
