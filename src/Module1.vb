@@ -68,9 +68,8 @@ Module Module1
         priceE2 = Form1.txtPriceE2.Text
     End Function
     Public Function Calculate() As Integer
-        ' And does not short-circuit, so all four price boxes must be non-empty. That includes the
-        ' discount prices even when their boxes are unticked, which ClearText handles by leaving
-        ' "0" in them.
+        ' All four price boxes must be non-empty. That includes the discount prices even when their
+        ' boxes are unticked, which ClearText handles by leaving "0" in them.
         If Form1.txtPriceE1.Text <> "" And Form1.txtPriceE2.Text <> "" And Form1.txtPriceD.Text <> "" And Form1.txtPriceN.Text <> "" Then
 
             On Error Resume Next
